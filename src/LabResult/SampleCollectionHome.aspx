@@ -1,5 +1,5 @@
 <%@ Page Language="VB" MasterPageFile="~/LabResult/LabResultHome.master"
-    AutoEventWireup="false" CodeFile="SampleCollectionHome.aspx.vb" Inherits="LR_SampleCollectionHome" %>
+    AutoEventWireup="false" CodeBehind="SampleCollectionHome.aspx.vb" Inherits="LR_SampleCollectionHome" %>
 
 <asp:Content ID="Content1" ContentPlaceHolderID="MasterHead" runat="Server">
     <!-- _Included -->
