@@ -721,8 +721,8 @@ Partial Class LR_SampleCollectionHome
             Htmlstring = (Htmlstring & "<div style='width:100%;box-sizing:border-box;max-height:265px;margin-bottom:5px;overflow-y:auto'>")
             Dim drrow As DataRow
             For Each drrow In DtProcedures.Select("", "PGC_DESC")
-                If hdnNSCode.Value <> "" Then
-                    If hdnNSCode.Value.Contains(drrow.Item("PG_CODE").ToString()) Then
+                If nscode <> "" Then
+                    If nscode.Contains(drrow.Item("PG_CODE").ToString()) Then
                         slctd = " class='Active' "
                         chkd = " checked='checked' "
                     Else
@@ -806,8 +806,8 @@ Partial Class LR_SampleCollectionHome
             Htmlstring = (Htmlstring & "<div style='width:100%;box-sizing:border-box;max-height:265px;margin-bottom:5px;overflow-y:auto'>")
             Dim drrow As DataRow
             For Each drrow In DtProcedures.Select("", "NSC_DESC")
-                If hidNurSations.Value <> "" Then
-                    If hidNurSations.Value.Contains(drrow.Item("NS_CODE").ToString()) Then
+                If nscode <> "" Then
+                    If nscode.Contains(drrow.Item("NS_CODE").ToString()) Then
                         slctd = " class='Active' "
                         chkd = " checked='checked' "
                     Else
