@@ -27,7 +27,7 @@ pg_lsclusters -h | grep -q "^$pgver main .* online" || as_root pg_ctlcluster "$p
 pg() { as_root runuser -u postgres -- psql -q -tAc "$1"; }
 [ "$(pg "SELECT 1 FROM pg_roles WHERE rolname = 'labresult'")" = 1 ] || pg "CREATE ROLE labresult LOGIN PASSWORD 'labresult'"
 [ "$(pg "SELECT 1 FROM pg_database WHERE datname = 'labresult'")" = 1 ] || pg "CREATE DATABASE labresult OWNER labresult"
-PGPASSWORD=labresult psql -q -h 127.0.0.1 -U labresult -d labresult -v ON_ERROR_STOP=1 -f "$root/db/schema.sql"
+PGOPTIONS="-c client_min_messages=warning" PGPASSWORD=labresult psql -q -h 127.0.0.1 -U labresult -d labresult -v ON_ERROR_STOP=1 -f "$root/db/schema.sql"
 
 # The web host: any earlier one is stopped first.
 mkdir -p "$run"
