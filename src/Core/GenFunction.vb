@@ -18,14 +18,15 @@ Namespace Cylaza.Sysatro.CAS.Core
 
         ''' <summary>
         ''' Registers a script with the page's ScriptManager, so that it runs after full and partial
-        ''' postbacks alike. Each call has its own key and adds to the others. With runNow False the
-        ''' script waits until the document is ready.
+        ''' postbacks alike. Each call has its own key and adds to the others; each script is closed
+        ''' with a semicolon, as the host joins them. With runNow False the script waits until the
+        ''' document is ready.
         ''' </summary>
         Public Sub RunScript(ByVal page As Page, ByVal script As String, ByVal runNow As Boolean)
             If Not runNow Then
-                script = "$(function(){" & script & ";});"
+                script = "$(function(){" & script & ";})"
             End If
-            ScriptManager.RegisterStartupScript(page, page.GetType(), "RunScript" & Guid.NewGuid().ToString("N"), script, True)
+            ScriptManager.RegisterStartupScript(page, page.GetType(), "RunScript" & Guid.NewGuid().ToString("N"), script & ";", True)
         End Sub
 
         ''' <summary>
