@@ -92,7 +92,8 @@ Partial Class LR_SampleCollectionHome
                     Else
                         DivToken.Style.Add("display", "none")
                     End If
-
+                Else
+                    DivToken.Style.Add("display", "none")
                 End If
             Else
                 DivToken.Style.Add("display", "none")
