@@ -555,7 +555,7 @@ Partial Class LR_SampleCollectionHome
                         sb.AppendLine(If(dr("CN_DISEASES") > 0, "<img id='imgalert' class='Contagious Vulnerable' src='../img/Diseases.png' alt='alert img' width='16px'>", ""))
                         sb.AppendLine("</div>")
                         ' The HP marker appears only when TSC_URGENT is not null and equals "H".
-                        sb.AppendLine(If(Not IsDBNull(dr("TSC_URGENT")), If(dr("TSC_URGENT") = "H", "<div class='Legend Priority HPSUM' style='float:right;padding: 1px;' title='High Priority Requests' <b>HP</b></div>", ""), ""))
+                        sb.AppendLine(If(Not IsDBNull(dr("TSC_URGENT")), If(dr("TSC_URGENT") = "H", "<div class='Legend Priority HPSUM' style='float:right;padding: 1px;' title='High Priority Requests'><b>HP</b></div>", ""), ""))
 
                         sb.AppendLine("</td>")
                         sb.AppendLine("<td style='width: 10%;' title='" & HtmlField(dr("NURSTATIONS")) & "'>")
