@@ -51,7 +51,7 @@ Public Class PageSession
     ''' </summary>
     Public Function PostBack(target As String, ParamArray changes() As String) As String
         Dim form = Fields()
-        Dim prefix = form.Keys.First(Function(k) k.EndsWith("$btnshow")).Replace("btnshow", "")
+        Dim prefix = form.Keys.First(Function(k) k.EndsWith("$txtFdate")).Replace("txtFdate", "")
         For i = 0 To changes.Length - 1 Step 2
             form(prefix & changes(i)) = changes(i + 1)
         Next
@@ -64,6 +64,11 @@ Public Class PageSession
     ''' <summary>The bill numbers in the list, top to bottom.</summary>
     Public Function Bills() As List(Of String)
         Return Regex.Matches(Html, "id='hidBillNo' type='hidden' runat='server' value='([^']*)'").Select(Function(m) m.Groups(1).Value).ToList()
+    End Function
+
+    ''' <summary>The list's row of a bill.</summary>
+    Public Function Row(billNo As String) As String
+        Return Regex.Match(Html, "<tr onclick='CollectSample\(this\);'>((?!</tr>).)*value='" & billNo & "'.*?</tr>", RegexOptions.Singleline).Value
     End Function
 
     ''' <summary>The number that a server element with this id shows.</summary>
