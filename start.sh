@@ -14,12 +14,20 @@ command -v fastcgi-mono-server4 >/dev/null || missing="$missing mono-fastcgi-ser
 command -v nginx >/dev/null || [ -x /usr/sbin/nginx ] || missing="$missing nginx-light"
 command -v pg_ctlcluster >/dev/null || missing="$missing postgresql"
 command -v curl >/dev/null || missing="$missing curl"
+command -v npm >/dev/null || missing="$missing npm"
 if [ -n "$missing" ]; then
     as_root apt-get update -q
     as_root env DEBIAN_FRONTEND=noninteractive apt-get install -y -q --no-install-recommends $missing
 fi
 
 dotnet build "$root/src/App.vbproj" -nologo -v q
+
+# Client scripts from npm, copied to where the master page and the page name them.
+cd "$root"
+[ node_modules/.package-lock.json -nt package-lock.json ] || npm ci --no-audit --no-fund
+mkdir -p src/Scripts src/ClientScript
+cp node_modules/jquery/dist/jquery.js node_modules/jquery-ui/dist/jquery-ui.js src/Scripts/
+cp node_modules/toastr/toastr.js node_modules/toastr/build/toastr.css src/ClientScript/
 
 # PostgreSQL: the newest cluster, the role and database when missing, then the schema.
 pgver=$(ls /etc/postgresql | sort -V | tail -n 1)
