@@ -74,7 +74,7 @@ CONF
 
 url="http://127.0.0.1:$port/LabResult/SampleCollectionHome.aspx"
 for i in $(seq 1 120); do
-    curl -s -o /dev/null "http://127.0.0.1:$port/stubs/Login.aspx" && break
+    curl -sf -o /dev/null "http://127.0.0.1:$port/stubs/Login.aspx" && break
     sleep 1
 done
 echo "$url"
