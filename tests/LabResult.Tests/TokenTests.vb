@@ -7,7 +7,7 @@ Public Class TokenTests
         Dim issued = Date.Now.AddMinutes(1)
         Seed.Execute("INSERT INTO sample_token VALUES ($1, $2)", seed.Id, issued)
         Dim page = PageSession.Open(seed, "Module=LR&DisplayToken=Y")
-        Assert.Contains($">{seed.Id}  at  {issued:dd/MM/yyyy hh:mm:ss tt}</label>", page.Html)
+        Assert.Contains($">{seed.Id}  at  {issued.ToString("dd/MM/yyyy hh:mm:ss tt", Globalization.CultureInfo.InvariantCulture)}</label>", page.Html)
         Assert.DoesNotContain("display:none", page.Element("DivToken"))
 
         Seed.Execute("INSERT INTO sample_token VALUES ($1, $2)", seed.Id & "B", issued.AddMinutes(1))
