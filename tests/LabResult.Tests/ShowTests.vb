@@ -34,6 +34,9 @@ Public Class ShowTests
         page.PostBack("btnshow", "txtBillID", "", "txtID", ptNo.TrimStart("0"c))
         Assert.Equal(ptNo, page.Value("txtID"))
         Assert.Equal({"001230", "000123"}, page.Bills())
+
+        page.PostBack("btnshow", "txtID", " ab12 ")
+        Assert.Equal("AB12", page.Value("txtID"))
     End Sub
 
     <Fact>
