@@ -105,6 +105,7 @@
                                     </div>
                                     <input type="hidden" id="hidNurSations" runat="server" /></span>
                             </div>
+                        <span class="divProcedures_lblText">Procedure Groups</span>
                         <div id="divNurseStationSel" runat="server" class="LGShadow  divNurseStationSel" style="left: 9px; display: none;">
                                     </div>
                                     <input type="hidden" id="hdnNSCode" runat="server" />

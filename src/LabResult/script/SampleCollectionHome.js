@@ -114,6 +114,7 @@ $(function () {
             SearchData();
         })
         .on('click', '.divNStations_lblText', function () { ServerControl('divNurstations').toggle(); })
+        .on('click', '.divProcedures_lblText', function () { ServerControl('divNurseStationSel').toggle(); })
         .on('change', '#ChkNAll, #ChkAll', function () {
             $(this).closest('.divNurseStationSel').find('li :checkbox').prop('checked', this.checked);
         })
