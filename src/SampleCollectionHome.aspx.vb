@@ -332,9 +332,9 @@ Partial Class LR_SampleCollectionHome
             ' pgcode is not part of the in-memory filter; only its trailing comma is removed
             ' before it goes to the back end.
             If pgcode <> "" Then
-                If Ipcnt > 0 And OPcnt <= 0 Then
+                If FilterCnd.Trim.Length = 0 And Ipcnt > 0 And OPcnt <= 0 Then
                     FilterCnd = " [OPIP] ='I' "
-                ElseIf Ipcnt <= 0 And OPcnt > 0 Then
+                ElseIf FilterCnd.Trim.Length = 0 And Ipcnt <= 0 And OPcnt > 0 Then
                     FilterCnd = " [OPIP] ='O' "
                 End If
                 pgcode = pgcode.TrimEnd(",")
@@ -354,9 +354,9 @@ Partial Class LR_SampleCollectionHome
                 End If
 
             ElseIf radHPSum.Checked = True Then
-                If Ipcnt > 0 And OPcnt <= 0 Then
+                If FilterCnd.Trim.Length = 0 And Ipcnt > 0 And OPcnt <= 0 Then
                     FilterCnd = " [OPIP] ='I' "
-                ElseIf Ipcnt <= 0 And OPcnt > 0 Then
+                ElseIf FilterCnd.Trim.Length = 0 And Ipcnt <= 0 And OPcnt > 0 Then
                     FilterCnd = " [OPIP] ='O' "
                 End If
                 If FilterCnd.Trim.Length > 0 Then
@@ -365,9 +365,9 @@ Partial Class LR_SampleCollectionHome
                     FilterCnd = " [TSC_URGENT]='H' "
                 End If
             ElseIf radVIPSum.Checked = True Then
-                If Ipcnt > 0 And OPcnt <= 0 Then
+                If FilterCnd.Trim.Length = 0 And Ipcnt > 0 And OPcnt <= 0 Then
                     FilterCnd = " [BMC_IPOP] ='I' "
-                ElseIf Ipcnt <= 0 And OPcnt > 0 Then
+                ElseIf FilterCnd.Trim.Length = 0 And Ipcnt <= 0 And OPcnt > 0 Then
                     FilterCnd = " [BMC_IPOP] ='O' "
                 End If
                 If FilterCnd.Trim.Length > 0 Then
@@ -376,9 +376,9 @@ Partial Class LR_SampleCollectionHome
                     FilterCnd = " [PTC_PTTYPE]='VI' "
                 End If
             ElseIf RadVVIPSum.Checked = True Then
-                If Ipcnt > 0 And OPcnt <= 0 Then
+                If FilterCnd.Trim.Length = 0 And Ipcnt > 0 And OPcnt <= 0 Then
                     FilterCnd = " [OPIP] ='I' "
-                ElseIf Ipcnt <= 0 And OPcnt > 0 Then
+                ElseIf FilterCnd.Trim.Length = 0 And Ipcnt <= 0 And OPcnt > 0 Then
                     FilterCnd = " [OPIP] ='O' "
                 End If
                 If FilterCnd.Trim.Length > 0 Then
@@ -387,9 +387,9 @@ Partial Class LR_SampleCollectionHome
                     FilterCnd = " [PTC_PTTYPE]='VV' "
                 End If
             ElseIf radEmerg.Checked = True Then
-                If Ipcnt > 0 And OPcnt <= 0 Then
+                If FilterCnd.Trim.Length = 0 And Ipcnt > 0 And OPcnt <= 0 Then
                     FilterCnd = " [OPIP] ='I' "
-                ElseIf Ipcnt <= 0 And OPcnt > 0 Then
+                ElseIf FilterCnd.Trim.Length = 0 And Ipcnt <= 0 And OPcnt > 0 Then
                     FilterCnd = " [OPIP] ='O' "
                 End If
                 If FilterCnd.Trim.Length > 0 Then
@@ -398,9 +398,9 @@ Partial Class LR_SampleCollectionHome
                     FilterCnd = " [BMC_ER]='Y' "
                 End If
             Else
-                If Ipcnt > 0 And OPcnt <= 0 Then
+                If FilterCnd.Trim.Length = 0 And Ipcnt > 0 And OPcnt <= 0 Then
                     FilterCnd = " [OPIP] ='I' "
-                ElseIf Ipcnt <= 0 And OPcnt > 0 Then
+                ElseIf FilterCnd.Trim.Length = 0 And Ipcnt <= 0 And OPcnt > 0 Then
                     FilterCnd = " [OPIP] ='O' "
                 End If
             End If
@@ -507,7 +507,7 @@ Partial Class LR_SampleCollectionHome
                         sb.AppendLine("<td style='width: 3%;text-align:left;'>")
                         slno = slno + 1
                         sb.AppendLine(slno)
-                        sb.AppendLine("<input id='hidSlno' type='hidden' runat='server' value='" & slno + 1 & "' />")
+                        sb.AppendLine("<input id='hidSlno' type='hidden' runat='server' value='" & slno & "' />")
                         sb.AppendLine("</td>")
                         sb.AppendLine("<td style='width: 6%;'>")
                         If dr("OPIP") = "I" Then

@@ -31,4 +31,20 @@ Public Class SearchTests
         Assert.Equal("", page.Value("hidptype"))
         Assert.Equal({"000002", "000001"}, page.Bills())
     End Sub
+
+    <Fact>
+    Public Sub PatientTypeHoldsForAUserWithOneRightAndProcedureGroups()
+        Dim seed = New Seed().Rights(True, False)
+        Dim blood = seed.Group("Blood")
+        Dim staff = seed.PatientType("Staff", "")
+        seed.Bill("000001", "I", 10, ptCode:=staff, pgCode:=blood, urgent:="H")
+        seed.Bill("000002", "I", 20, ptCode:=seed.PatientType("General", ""), pgCode:=blood, urgent:="H")
+        Dim page = PageSession.Open(seed)
+
+        page.PostBack("btndummy", "txtserpattype", staff, "hidptype", staff)
+        Assert.Equal({"000001"}, page.Bills())
+
+        page.PostBack("btndummy", "Type", "radHPSum")
+        Assert.Equal({"000001"}, page.Bills())
+    End Sub
 End Class
