@@ -9,9 +9,6 @@ Partial Class LR_SampleCollectionHome
     Inherits System.Web.UI.Page
     Private _genFn As New GenFunction
     Dim DtBillDet As New DataTable
-    Dim nRow As Integer = 0
-
-    Private _proCode As String = ""
 #Region "PageLoad"
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
@@ -50,7 +47,7 @@ Partial Class LR_SampleCollectionHome
             End If
 
             Dim LrBLL As New LabResultBLL
-            Dim TmpParameter As New LABParameterSettingDTO
+            Dim TmpParameter As LABParameterSettingDTO
             TmpParameter = LrBLL.GetLabParameter(Session("HoCode"), LNSCode)
 
             ' The default range starts InterfaceFrmDateBeforeCrnDate days before today; a setting
@@ -83,8 +80,7 @@ Partial Class LR_SampleCollectionHome
             ' The token line shows only when the query string has DisplayToken=Y and the last
             ' token row has both a token and a bill date.
             If Request("DisplayToken") = "Y" Then
-                Dim DtToken As New DataTable
-                Dim dttime As Date
+                Dim DtToken As DataTable
                 DtToken = New SampleCollectionBLL().GetTokenNumber()
                 If DtToken.Rows.Count > 0 Then
                     If Not IsDBNull(DtToken.Rows(0).Item("lasttoken")) And Not IsDBNull(DtToken.Rows(0).Item("billdate")) Then
@@ -405,26 +401,23 @@ Partial Class LR_SampleCollectionHome
                 End If
             End If
             Dim Fdate, Tdate As Date
-            Dim FStr, TStr As String
             Dim FdBlnValid, TdBlnValid As Boolean
             ' An unreadable From or To date falls back to today and is written back to its box, so
             ' the range shown matches the range queried.
             FdBlnValid = _genFn.ConvertToDate(txtFdate.Value, Fdate, "dd/MM/yyyy")
             If FdBlnValid = False Then
                 Fdate = Date.Today
-                FStr = _genFn.GetDateString(Fdate, "dd/MM/yyyy")
-                txtFdate.Value = FStr
+                txtFdate.Value = _genFn.GetDateString(Fdate, "dd/MM/yyyy")
             End If
 
             TdBlnValid = _genFn.ConvertToDate(txtTdate.Value, Tdate, "dd/MM/yyyy")
             If TdBlnValid = False Then
                 Tdate = Date.Today
-                TStr = _genFn.GetDateString(Tdate, "dd/MM/yyyy")
-                txtTdate.Value = TStr
+                txtTdate.Value = _genFn.GetDateString(Tdate, "dd/MM/yyyy")
             End If
             DtBillDet = New SampleCollectionBLL().GetCurrentDayBill(PatientNo, Session("HoCode").ToString.Trim, "", NS_CODE.Trim, pgcode.Trim, Fdate, Tdate, "Y", Bmno, txtPatName.Value, ipop, txtSeriveNo.Value.Trim, txtmobileno.Value.Trim, "")
             If DtBillDet.Rows.Count > 0 Then
-                Dim tempDataTable As New DataTable
+                Dim tempDataTable As DataTable
                 ' This unfiltered copy feeds the count badges below.
                 tempDataTable = DtBillDet.Copy
                 Dim strCond As String = ""
@@ -668,9 +661,6 @@ Partial Class LR_SampleCollectionHome
 
 
         Catch ex As Exception
-            Dim trace As New StackTrace(ex, True)
-            Dim frame As StackFrame = trace.GetFrame(trace.FrameCount - 1)
-            Dim linenumbr As Integer = frame.GetFileLineNumber()
             _genFn.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & _
                 HttpContext.Current.Request.RawUrl, ex, "", "")
             _genFn.RunScript(Me, "ShowError('Error','Error in loading bill details ');", True)
@@ -703,14 +693,11 @@ Partial Class LR_SampleCollectionHome
     ''' user, sorted by description. With no groups, the picker is emptied and hidden.
     ''' </summary>
     Public Sub FillProcedures()
-        Dim DtProcedures As New DataTable
+        Dim DtProcedures As DataTable
         Dim Htmlstring, slctd, chkd, nscode As String
         Htmlstring = ""
         slctd = ""
         chkd = ""
-        Htmlstring = ""
-        slctd = ""
-        DtProcedures.Clear()
 
         Dim k As Integer = 0
         Dim LBLL As New LabResultBLL
@@ -787,18 +774,13 @@ Partial Class LR_SampleCollectionHome
     ''' description.
     ''' </summary>
     Public Sub FillNursingStation()
-        Dim GenFn As New GenFunction
-        Dim DtProcedures As New DataTable
+        Dim DtProcedures As DataTable
         Dim Htmlstring, slctd, chkd, nscode As String
         Htmlstring = ""
         slctd = ""
         chkd = ""
-        Htmlstring = ""
-        slctd = ""
-        DtProcedures.Clear()
 
         Dim k As Integer = 0
-        Dim LBLL As New LabResultBLL
         DtProcedures = New LabResultBLL().GetNursingStationList("", Session("HoCode").ToString())
 
         nscode = hidNurSations.Value
@@ -834,7 +816,7 @@ Partial Class LR_SampleCollectionHome
             divNurstations.InnerHtml = Htmlstring
         Else
             divNurstations.InnerHtml = ""
-            GenFn.RunScript(Me, "$('#divNurstations').hide();", True)
+            _genFn.RunScript(Me, "$('#divNurstations').hide();", True)
         End If
 
     End Sub
@@ -883,8 +865,7 @@ Partial Class LR_SampleCollectionHome
 
 
             If Request("DisplayToken") = "Y" Then
-                Dim DtToken As New DataTable
-                Dim dttime As Date
+                Dim DtToken As DataTable
                 DtToken = New SampleCollectionBLL().GetTokenNumber()
                 If DtToken.Rows.Count > 0 Then
                     If Not IsDBNull(DtToken.Rows(0).Item("lasttoken")) And Not IsDBNull(DtToken.Rows(0).Item("billdate")) Then
