@@ -705,8 +705,8 @@ Partial Class LR_SampleCollectionHome
 
         nscode = hdnNSCode.Value
         If DtProcedures.Rows.Count > 0 Then
-            Htmlstring = ("<ul style='padding:0px;margin-top:0px;min-width:230px !important'>" & "<span style='line-height: 18px;margin-left:0px;width:100%;box-sizing:border-box;margin-top: 0px;' class='DocSelTitle'>" & "<input type='checkbox' id='ChkAll' runat='server' style='float: left;margin-right: 19px;left:6px;top:2px'/>Change Procedure Groups" & "</span> " & "<img id='imgNurseClose' src='../Img/whiteclose.png' title='Close' class='BoxClose'" & " style='background: rgb(100, 93, 93);opacity: unset;width: 14px;background: rgb(211, 71, 27);top:6px; height: 14px;padding:3px;margin-right: 0px;margin-top:18px;'>")
-            Htmlstring = (Htmlstring & "<div style='width:100%;box-sizing:border-box;max-height:265px;margin-bottom:5px;overflow-y:auto'>")
+            Htmlstring = "<ul style='padding:0px;margin-top:0px;min-width:230px !important'>" & "<span style='line-height: 18px;margin-left:0px;width:100%;box-sizing:border-box;margin-top: 0px;' class='DocSelTitle'>" & "<input type='checkbox' id='ChkAll' runat='server' style='float: left;margin-right: 19px;left:6px;top:2px'/>Change Procedure Groups" & "</span> " & "<img id='imgNurseClose' src='../Img/whiteclose.png' title='Close' class='BoxClose'" & " style='background: rgb(100, 93, 93);opacity: unset;width: 14px;background: rgb(211, 71, 27);top:6px; height: 14px;padding:3px;margin-right: 0px;margin-top:18px;'>"
+            Htmlstring = Htmlstring & "<div style='width:100%;box-sizing:border-box;max-height:265px;margin-bottom:5px;overflow-y:auto'>"
             Dim drrow As DataRow
             For Each drrow In DtProcedures.Select("", "PGC_DESC")
                 If nscode <> "" Then
@@ -722,18 +722,18 @@ Partial Class LR_SampleCollectionHome
                     chkd = " checked='checked' "
                 End If
 
-                k = (k + 1)
-                Htmlstring = (Htmlstring & "<li data-Nscode='" & HtmlField(drrow.Item("PG_CODE")) & "'><a style='width:100% !important;box-sizing:border-box;height:30px;' href='#' " & slctd & "><input type='checkbox' " & chkd & " id=chkProcedure" & k.ToString() & " style='float: left;margin-right: 19px;top: 3px;'/>" & HttpUtility.HtmlEncode(Trim(StrConv(Trim(drrow.Item("PGC_DESC")), VbStrConv.ProperCase))) & "</a></li>")
+                k = k + 1
+                Htmlstring = Htmlstring & "<li data-Nscode='" & HtmlField(drrow.Item("PG_CODE")) & "'><a style='width:100% !important;box-sizing:border-box;height:30px;' href='#' " & slctd & "><input type='checkbox' " & chkd & " id=chkProcedure" & k.ToString() & " style='float: left;margin-right: 19px;top: 3px;'/>" & HttpUtility.HtmlEncode(Trim(StrConv(Trim(drrow.Item("PGC_DESC")), VbStrConv.ProperCase))) & "</a></li>"
                 ' The hidden field collects each code quoted and comma-terminated. Groups P1 and
                 ' P2 give 'P1','P2',. Callers strip the final comma with TrimEnd(",") before
                 ' passing it on.
-                hdnNSCode.Value = (hdnNSCode.Value.Trim() & ("'" & (drrow.Item("PG_CODE") & "',")))
+                hdnNSCode.Value = hdnNSCode.Value.Trim() & "'" & drrow.Item("PG_CODE") & "',"
             Next
-            Htmlstring = (Htmlstring & "</ul>")
-            Htmlstring = (Htmlstring & "<div style='width:100%;box-sizing:border-box;text-align:center;background-color: #f1f1f1;'>")
-            Htmlstring = (Htmlstring & "<input type='button' class='NewButton' id='btnNurseOk' value='OK' runat='server' style='width: 55px;margin-left: 0px !important;margin-top: 5px;margin-bottom: 5px;'/>")
-            Htmlstring = (Htmlstring & "<input type='button' class='NewButton' id='btnNurseClose' value='Cancel' runat='server' style='width: 55px;margin-left: 4px' />")
-            Htmlstring = (Htmlstring & "</div>")
+            Htmlstring = Htmlstring & "</ul>"
+            Htmlstring = Htmlstring & "<div style='width:100%;box-sizing:border-box;text-align:center;background-color: #f1f1f1;'>"
+            Htmlstring = Htmlstring & "<input type='button' class='NewButton' id='btnNurseOk' value='OK' runat='server' style='width: 55px;margin-left: 0px !important;margin-top: 5px;margin-bottom: 5px;'/>"
+            Htmlstring = Htmlstring & "<input type='button' class='NewButton' id='btnNurseClose' value='Cancel' runat='server' style='width: 55px;margin-left: 4px' />"
+            Htmlstring = Htmlstring & "</div>"
             divNurseStationSel.InnerHtml = Htmlstring
         Else
             divNurseStationSel.InnerHtml = ""
@@ -785,8 +785,8 @@ Partial Class LR_SampleCollectionHome
 
         nscode = hidNurSations.Value
         If DtProcedures.Rows.Count > 0 Then
-            Htmlstring = ("<ul style='padding:0px;margin-top:0px;min-width:230px !important'>" & "<span style='line-height: 18px;margin-left:0px;width:100%;box-sizing:border-box;margin-top: 0px;' class='DocSelTitle'>" & "<input type='checkbox' id='ChkNAll' runat='server' style='float: left;margin-right: 19px;left:6px;top:2px'/>Change Nursing Stations" & "</span> " & "<img id='imgNClose' src='../Img/whiteclose.png' title='Close' class='BoxClose'" & " style='background: rgb(100, 93, 93);opacity: unset;width: 14px;background: rgb(211, 71, 27);top:6px; height: 14px;padding:3px;margin-right: 0px;margin-top:18px;'>")
-            Htmlstring = (Htmlstring & "<div style='width:100%;box-sizing:border-box;max-height:265px;margin-bottom:5px;overflow-y:auto'>")
+            Htmlstring = "<ul style='padding:0px;margin-top:0px;min-width:230px !important'>" & "<span style='line-height: 18px;margin-left:0px;width:100%;box-sizing:border-box;margin-top: 0px;' class='DocSelTitle'>" & "<input type='checkbox' id='ChkNAll' runat='server' style='float: left;margin-right: 19px;left:6px;top:2px'/>Change Nursing Stations" & "</span> " & "<img id='imgNClose' src='../Img/whiteclose.png' title='Close' class='BoxClose'" & " style='background: rgb(100, 93, 93);opacity: unset;width: 14px;background: rgb(211, 71, 27);top:6px; height: 14px;padding:3px;margin-right: 0px;margin-top:18px;'>"
+            Htmlstring = Htmlstring & "<div style='width:100%;box-sizing:border-box;max-height:265px;margin-bottom:5px;overflow-y:auto'>"
             Dim drrow As DataRow
             For Each drrow In DtProcedures.Select("", "NSC_DESC")
                 If nscode <> "" Then
@@ -802,17 +802,17 @@ Partial Class LR_SampleCollectionHome
                     chkd = " checked='checked' "
                 End If
 
-                k = (k + 1)
-                Htmlstring = (Htmlstring & "<li data-Nscode='" & HtmlField(drrow.Item("NS_CODE")) & "'><a style='width:100% !important;box-sizing:border-box;height:30px;' href='#' " & slctd & "><input type='checkbox' " & chkd & " id=chkNProcedure" & k.ToString() & " style='float: left;margin-right: 19px;top: 3px;'/>" & HttpUtility.HtmlEncode(Trim(StrConv(Trim(drrow.Item("NSC_DESC")), VbStrConv.ProperCase))) & "</a></li>")
+                k = k + 1
+                Htmlstring = Htmlstring & "<li data-Nscode='" & HtmlField(drrow.Item("NS_CODE")) & "'><a style='width:100% !important;box-sizing:border-box;height:30px;' href='#' " & slctd & "><input type='checkbox' " & chkd & " id=chkNProcedure" & k.ToString() & " style='float: left;margin-right: 19px;top: 3px;'/>" & HttpUtility.HtmlEncode(Trim(StrConv(Trim(drrow.Item("NSC_DESC")), VbStrConv.ProperCase))) & "</a></li>"
 
                 ' Same quoted, comma-terminated format as the procedure group codes.
-                hidNurSations.Value = (hidNurSations.Value.Trim() & ("'" & (drrow.Item("NS_CODE") & "',")))
+                hidNurSations.Value = hidNurSations.Value.Trim() & "'" & drrow.Item("NS_CODE") & "',"
             Next
-            Htmlstring = (Htmlstring & "</ul>")
-            Htmlstring = (Htmlstring & "<div style='width:100%;box-sizing:border-box;text-align:center;background-color: #f1f1f1;'>")
-            Htmlstring = (Htmlstring & "<input type='button' class='NewButton' id='btnNOk' value='OK' runat='server' style='width: 55px;margin-top: 5px;margin-bottom: 5px;'/>")
-            Htmlstring = (Htmlstring & "<input type='button' class='NewButton' id='btnNClose' value='Cancel' runat='server' style='width: 55px;margin-left: 4px' />")
-            Htmlstring = (Htmlstring & "</div>")
+            Htmlstring = Htmlstring & "</ul>"
+            Htmlstring = Htmlstring & "<div style='width:100%;box-sizing:border-box;text-align:center;background-color: #f1f1f1;'>"
+            Htmlstring = Htmlstring & "<input type='button' class='NewButton' id='btnNOk' value='OK' runat='server' style='width: 55px;margin-top: 5px;margin-bottom: 5px;'/>"
+            Htmlstring = Htmlstring & "<input type='button' class='NewButton' id='btnNClose' value='Cancel' runat='server' style='width: 55px;margin-left: 4px' />"
+            Htmlstring = Htmlstring & "</div>"
             divNurstations.InnerHtml = Htmlstring
         Else
             divNurstations.InnerHtml = ""
