@@ -36,19 +36,19 @@ Partial Class LR_SampleCollectionHome
         End Select
         If Not IsPostBack Then
 
-            Dim LNSCode As String = ""
+            Dim LbCode As String = ""
             ' The lab outlet code comes from the session when it is set; otherwise it is looked up
             ' for the session's HoCode. Session("HoCode") must be present, because ToString is
             ' called on it.
             If IsNothing(Session("LbCode")) Then
-                LNSCode = New LabResultBLL().GetLabOutLet(Session("HoCode").ToString.Trim).Trim
+                LbCode = New LabResultBLL().GetLabOutLet(Session("HoCode").ToString.Trim).Trim
             Else
-                LNSCode = Session("LbCode").ToString()
+                LbCode = Session("LbCode").ToString()
             End If
 
             Dim LrBLL As New LabResultBLL
             Dim TmpParameter As LABParameterSettingDTO
-            TmpParameter = LrBLL.GetLabParameter(Session("HoCode"), LNSCode)
+            TmpParameter = LrBLL.GetLabParameter(Session("HoCode"), LbCode)
 
             ' The default range starts InterfaceFrmDateBeforeCrnDate days before today; a setting
             ' of 3 makes the From box show the date three days back. InvariantCulture keeps "/" as
@@ -694,7 +694,7 @@ Partial Class LR_SampleCollectionHome
     ''' </summary>
     Public Sub FillProcedures()
         Dim DtProcedures As DataTable
-        Dim Htmlstring, slctd, chkd, nscode As String
+        Dim Htmlstring, slctd, chkd, pgcode As String
         Htmlstring = ""
         slctd = ""
         chkd = ""
@@ -703,14 +703,14 @@ Partial Class LR_SampleCollectionHome
         Dim LBLL As New LabResultBLL
         DtProcedures = LBLL.GetProcedureGroups(Request("Module"), Session("UserCode"))
 
-        nscode = hdnNSCode.Value
+        pgcode = hdnNSCode.Value
         If DtProcedures.Rows.Count > 0 Then
             Htmlstring = "<ul style='padding:0px;margin-top:0px;min-width:230px !important'>" & "<span style='line-height: 18px;margin-left:0px;width:100%;box-sizing:border-box;margin-top: 0px;' class='DocSelTitle'>" & "<input type='checkbox' id='ChkAll' runat='server' style='float: left;margin-right: 19px;left:6px;top:2px'/>Change Procedure Groups" & "</span> " & "<img id='imgNurseClose' src='../Img/whiteclose.png' title='Close' class='BoxClose'" & " style='background: rgb(100, 93, 93);opacity: unset;width: 14px;background: rgb(211, 71, 27);top:6px; height: 14px;padding:3px;margin-right: 0px;margin-top:18px;'>"
             Htmlstring = Htmlstring & "<div style='width:100%;box-sizing:border-box;max-height:265px;margin-bottom:5px;overflow-y:auto'>"
             Dim drrow As DataRow
             For Each drrow In DtProcedures.Select("", "PGC_DESC")
-                If nscode <> "" Then
-                    If nscode.Contains(drrow.Item("PG_CODE").ToString()) Then
+                If pgcode <> "" Then
+                    If pgcode.Contains(drrow.Item("PG_CODE").ToString()) Then
                         slctd = " class='Active' "
                         chkd = " checked='checked' "
                     Else
@@ -749,10 +749,10 @@ Partial Class LR_SampleCollectionHome
         If txtserpattype.Value = "" Then
             hidptype.Value = ""
         End If
-        Dim strip As String = Trim(hidCuripop.Value)
+        Dim ipop As String = Trim(hidCuripop.Value)
         ' Unlike btnshow, this passes the patient ID and bill number as typed, with no number
         ' conversion or zero padding.
-        LoadBillDetails(txtID.Value.Trim, hidptype.Value, hdnNSCode.Value.Trim.TrimEnd(","), hidNurSations.Value.TrimEnd(","), txtBillID.Value.Trim, strip)
+        LoadBillDetails(txtID.Value.Trim, hidptype.Value, hdnNSCode.Value.Trim.TrimEnd(","), hidNurSations.Value.TrimEnd(","), txtBillID.Value.Trim, ipop)
         ' This is set after loading, so it only affects the single-row auto-open on the next load.
         hidtrclicked.Value = "N"
         Select Case hidCuripop.Value
@@ -774,21 +774,21 @@ Partial Class LR_SampleCollectionHome
     ''' description.
     ''' </summary>
     Public Sub FillNursingStation()
-        Dim DtProcedures As DataTable
+        Dim DtNursingStations As DataTable
         Dim Htmlstring, slctd, chkd, nscode As String
         Htmlstring = ""
         slctd = ""
         chkd = ""
 
         Dim k As Integer = 0
-        DtProcedures = New LabResultBLL().GetNursingStationList("", Session("HoCode").ToString())
+        DtNursingStations = New LabResultBLL().GetNursingStationList("", Session("HoCode").ToString())
 
         nscode = hidNurSations.Value
-        If DtProcedures.Rows.Count > 0 Then
+        If DtNursingStations.Rows.Count > 0 Then
             Htmlstring = "<ul style='padding:0px;margin-top:0px;min-width:230px !important'>" & "<span style='line-height: 18px;margin-left:0px;width:100%;box-sizing:border-box;margin-top: 0px;' class='DocSelTitle'>" & "<input type='checkbox' id='ChkNAll' runat='server' style='float: left;margin-right: 19px;left:6px;top:2px'/>Change Nursing Stations" & "</span> " & "<img id='imgNClose' src='../Img/whiteclose.png' title='Close' class='BoxClose'" & " style='background: rgb(100, 93, 93);opacity: unset;width: 14px;background: rgb(211, 71, 27);top:6px; height: 14px;padding:3px;margin-right: 0px;margin-top:18px;'>"
             Htmlstring = Htmlstring & "<div style='width:100%;box-sizing:border-box;max-height:265px;margin-bottom:5px;overflow-y:auto'>"
             Dim drrow As DataRow
-            For Each drrow In DtProcedures.Select("", "NSC_DESC")
+            For Each drrow In DtNursingStations.Select("", "NSC_DESC")
                 If nscode <> "" Then
                     If nscode.Contains(drrow.Item("NS_CODE").ToString()) Then
                         slctd = " class='Active' "
