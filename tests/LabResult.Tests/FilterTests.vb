@@ -1,4 +1,4 @@
-''' <summary>Jobs 5, 6 and 7: the All / IP / OP switch, the summary badges and the pickers.</summary>
+''' <summary>The All / IP / OP switch, the summary badges and the pickers.</summary>
 Public Class FilterTests
 
     <Fact>

@@ -1,6 +1,6 @@
 Imports System.Globalization
 
-''' <summary>Jobs 1 and 2: opening the page, signed in or not.</summary>
+''' <summary>Opening the page, signed in or not.</summary>
 Public Class FirstLoadTests
 
     <Fact>

@@ -1,4 +1,4 @@
-''' <summary>Job 8: what the IP and OP sample collection rights let the user see.</summary>
+''' <summary>What the IP and OP sample collection rights let the user see.</summary>
 Public Class RightsTests
 
     <Theory>

@@ -1,4 +1,4 @@
-''' <summary>Jobs 10, 11 and 12: the focus, the marks of a row and the single result.</summary>
+''' <summary>The focus, the marks of a row and the single result.</summary>
 Public Class RowTests
 
     <Theory>

@@ -1,4 +1,4 @@
-''' <summary>Job 4: the search boxes and the patient type, through the search icon (btndummy).</summary>
+''' <summary>The search boxes and the patient type, through the search icon (btndummy).</summary>
 Public Class SearchTests
 
     <Fact>

@@ -1,6 +1,6 @@
 Imports System.Globalization
 
-''' <summary>Job 3: the Show button.</summary>
+''' <summary>The Show button.</summary>
 Public Class ShowTests
     Private Shared Function Day(offset As Integer) As String
         Return Date.Today.AddDays(offset).ToString("dd/MM/yyyy", CultureInfo.InvariantCulture)

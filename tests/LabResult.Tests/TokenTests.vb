@@ -1,4 +1,4 @@
-''' <summary>Job 9: the token line. The last token is the site's, so these tests run one at a time.</summary>
+''' <summary>The token line. The last token is the site's, so these tests run one at a time.</summary>
 Public Class TokenTests
 
     <Fact>
