@@ -566,7 +566,7 @@ Partial Class LR_SampleCollectionHome
                         sb.AppendLine("</td>")
                         sb.AppendLine("<td style='width: 3%;'>")
                         Dim AllergyBLL As New AllergiesBLL
-                        Dim dtAllergy As New DataTable
+                        Dim dtAllergy As DataTable
                         Dim dtIntolerance As DataTable
                         ' Two allergy lookups run per row, so the cost of building the list grows
                         ' with the number of bills. The icon appears when either the allergy table
